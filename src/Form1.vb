@@ -202,13 +202,13 @@ Public Class Form1
                 cr = "S"
             End If
             ' CInt rounds to nearest rather than truncating, so u can come out one above the whole
-            ' degrees and v can come out negative.
+            ' degrees and v can come out negative: then v + 60 is the minutes past u - 1.
             u = CInt(Math.Abs(lat1 + (yVal * (Int / 60))))
             v = CInt(((Math.Abs(lat1 + (yVal * (Int / 60))) - u) * 60))
-            If v < 0 Then v = v * -1 : u = u - 1
+            If v < 0 Then v = v + 60 : u = u - 1
             ' Each row is a quoted label then the type, split by the comma declared as the
             ' Delimiter.
-            midFile.WriteLine("""" & u.ToString & Chr(186) & " " & v & "' " & cr & """,""" & "Lat")
+            midFile.WriteLine("""" & u.ToString & Chr(186) & " " & v & "' " & cr & """,""" & "Lat""")
 
         Next
 
@@ -229,8 +229,8 @@ Public Class Form1
             End If
             w = CInt(Math.Abs(lon1 + (xVal * (Int / 60))))
             z = CInt(((Math.Abs(lon1 + (xVal * (Int / 60))) - w) * 60))
-            If z < 0 Then z = z * -1 : w = w - 1
-            midFile.WriteLine("""" & w.ToString & Chr(186) & " " & z & "' " & cr & """,""" & "Lon")
+            If z < 0 Then z = z + 60 : w = w - 1
+            midFile.WriteLine("""" & w.ToString & Chr(186) & " " & z & "' " & cr & """,""" & "Lon""")
 
         Next
 
