@@ -32,7 +32,7 @@ Public Class Form1
 
             If txtPath.Text.Equals("") Then
                 txtStatus.Text = "Please choose an output file"
-            ElseIf Not txtPath.Text.Contains(".") Then
+            ElseIf Not Path.GetFileName(txtPath.Text).Contains(".") Then
                 txtStatus.Text = "Output file must have extension."
             ElseIf txtLat1.Text.Equals("") Or txtLat2.Text.Equals("") Then
                 txtStatus.Text = "Please enter a Latitude for each end of the Grid"
@@ -77,7 +77,7 @@ Public Class Form1
 
             If txtPath.Text.Equals("") Then
                 txtStatus.Text = "Please choose an output file"
-            ElseIf Not txtPath.Text.Contains(".") Then
+            ElseIf Not Path.GetFileName(txtPath.Text).Contains(".") Then
                 txtStatus.Text = "Output file must have extension."
             ElseIf txtLat1.Text.Equals("") Or txtLat2.Text.Equals("") Then
                 txtStatus.Text = "Please enter a Northing for each end of the Grid"
@@ -137,106 +137,107 @@ Public Class Form1
         Dim datum As String
         Dim cr As Char
 
-        'Create IO objects for writing to output file and .mid file
-        Dim outputFile As New StreamWriter(txtPath.Text)
+        'Create IO objects for writing to output file and .mid file, closed by Using if one throws
         ' The .mid path replaces everything from the last "." onward. This relies on the check
-        ' that the path contains a ".", since LastIndexOf would return -1 and Remove would throw.
-        Dim midFile As New StreamWriter(txtPath.Text.Remove(txtPath.Text.LastIndexOf(".")) + ".mid")
+        ' that the file name contains a ".", since LastIndexOf would return -1 and Remove would throw.
+        Using outputFile As New StreamWriter(txtPath.Text), _
+            midFile As New StreamWriter(txtPath.Text.Remove(txtPath.Text.LastIndexOf(".")) + ".mid")
 
-        'Assign modifiers to variables and convert to Doubles
-        If Val(Trim(txtLat1.Text)) <= Val(Trim(txtLat2.Text)) Then
-            lat1 = Val(Trim(txtLat1.Text))
-            lat2 = Val(Trim(txtLat2.Text))
-        Else
-            lat1 = Val(Trim(txtLat2.Text))
-            lat2 = Val(Trim(txtLat1.Text))
-        End If
-
-        If Val(Trim(txtLon1.Text)) <= Val(Trim(txtLon2.Text)) Then
-            lon1 = Val(Trim(txtLon1.Text))
-            lon2 = Val(Trim(txtLon2.Text))
-        Else
-            lon1 = Val(Trim(txtLon2.Text))
-            lon2 = Val(Trim(txtLon1.Text))
-        End If
-
-        Int = CInt(Val(Trim(txtInt.Text)))
-
-        datum = cmbDatum.Text
-
-        'Start writing constant portion of .mif
-        outputFile.WriteLine(" Version 300 ")
-        outputFile.WriteLine("Charset ""WindowsLatin1"" ")
-        outputFile.WriteLine("Delimiter"",""")
-        outputFile.WriteLine("CoordSys Earth Projection 1," & datum)
-        outputFile.WriteLine("Columns 2")
-        ' Labels must fit the Char widths declared here. The longest Lat/Lon label is about a
-        ' dozen characters, and the Type values are three letters.
-        outputFile.WriteLine("  Grid_value Char( 20)")
-        outputFile.WriteLine("  Type       Char( 3)")
-        outputFile.WriteLine("Data")
-
-        'Set boundry conditions for looping variables
-        x = CInt(((lat2 - lat1) * (60 / Int)) + 1) 'Lat Lines
-        y = CInt(((lon2 - lon1) * (60 / Int)) + 1) 'Lon Lines
-
-        c = CInt(((lat2 - lat1) * 60) + 1) 'Lat node positions
-        d = CInt(((lon2 - lon1) * 60) + 1) 'Lon node positions
-
-        'Inform the user of the progress
-        txtStatus.Text = "Processing..."
-
-        'Draw first set of lines for lat
-        For yVal = 0 To (x - 1)
-
-            'Draw array of points for every line using nested loop
-            outputFile.WriteLine("Pline " & d)
-            For xVal = 0 To (d - 1)
-                'outputfile -> .mif     midfile -> .mid
-                outputFile.WriteLine("   " & (lon1 + (xVal / 60)) & "   " & (lat1 + (yVal * (Int / 60))))
-            Next
-            'no outputfile -> .mid
-            If lat1 + (yVal * (Int / 60)) >= 0 Then
-                cr = "N"
+            'Assign modifiers to variables and convert to Doubles
+            If Val(Trim(txtLat1.Text)) <= Val(Trim(txtLat2.Text)) Then
+                lat1 = Val(Trim(txtLat1.Text))
+                lat2 = Val(Trim(txtLat2.Text))
             Else
-                cr = "S"
+                lat1 = Val(Trim(txtLat2.Text))
+                lat2 = Val(Trim(txtLat1.Text))
             End If
-            ' CInt rounds to nearest rather than truncating, so u can come out one above the whole
-            ' degrees and v can come out negative: then v + 60 is the minutes past u - 1.
-            u = CInt(Math.Abs(lat1 + (yVal * (Int / 60))))
-            v = CInt(((Math.Abs(lat1 + (yVal * (Int / 60))) - u) * 60))
-            If v < 0 Then v = v + 60 : u = u - 1
-            ' Each row is a quoted label then the type, split by the comma declared as the
-            ' Delimiter.
-            midFile.WriteLine("""" & u.ToString & Chr(186) & " " & v & "' " & cr & """,""" & "Lat""")
 
-        Next
-
-        'Draw second set of lines for lon
-        For xVal = 0 To (y - 1)
-
-            'Draw array of points for every line using nested loop
-            outputFile.WriteLine("Pline " & c)
-            For yVal = 0 To (c - 1)
-                'outputfile -> .mif     midfile -> .mid
-                outputFile.WriteLine("   " & (lon1 + (xVal * (Int / 60))) & "   " & (lat1 + (yVal / 60)))
-            Next
-            'no outputfile -> .mid
-            If lon1 + (xVal * (Int / 60)) >= 0 Then
-                cr = "E"
+            If Val(Trim(txtLon1.Text)) <= Val(Trim(txtLon2.Text)) Then
+                lon1 = Val(Trim(txtLon1.Text))
+                lon2 = Val(Trim(txtLon2.Text))
             Else
-                cr = "W"
+                lon1 = Val(Trim(txtLon2.Text))
+                lon2 = Val(Trim(txtLon1.Text))
             End If
-            w = CInt(Math.Abs(lon1 + (xVal * (Int / 60))))
-            z = CInt(((Math.Abs(lon1 + (xVal * (Int / 60))) - w) * 60))
-            If z < 0 Then z = z + 60 : w = w - 1
-            midFile.WriteLine("""" & w.ToString & Chr(186) & " " & z & "' " & cr & """,""" & "Lon""")
 
-        Next
+            Int = CInt(Val(Trim(txtInt.Text)))
 
-        'Close files when through
-        outputFile.Close()
-        midFile.Close()
+            datum = cmbDatum.Text
+
+            'Start writing constant portion of .mif
+            outputFile.WriteLine(" Version 300 ")
+            outputFile.WriteLine("Charset ""WindowsLatin1"" ")
+            outputFile.WriteLine("Delimiter"",""")
+            outputFile.WriteLine("CoordSys Earth Projection 1," & datum)
+            outputFile.WriteLine("Columns 2")
+            ' Labels must fit the Char widths declared here. The longest Lat/Lon label is about a
+            ' dozen characters, and the Type values are three letters.
+            outputFile.WriteLine("  Grid_value Char( 20)")
+            outputFile.WriteLine("  Type       Char( 3)")
+            outputFile.WriteLine("Data")
+
+            'Set boundry conditions for looping variables
+            x = CInt(((lat2 - lat1) * (60 / Int)) + 1) 'Lat Lines
+            y = CInt(((lon2 - lon1) * (60 / Int)) + 1) 'Lon Lines
+
+            c = CInt(((lat2 - lat1) * 60) + 1) 'Lat node positions
+            d = CInt(((lon2 - lon1) * 60) + 1) 'Lon node positions
+
+            'Inform the user of the progress
+            txtStatus.Text = "Processing..."
+
+            'Draw first set of lines for lat
+            For yVal = 0 To (x - 1)
+
+                'Draw array of points for every line using nested loop
+                outputFile.WriteLine("Pline " & d)
+                For xVal = 0 To (d - 1)
+                    'outputfile -> .mif     midfile -> .mid
+                    outputFile.WriteLine("   " & (lon1 + (xVal / 60)) & "   " & (lat1 + (yVal * (Int / 60))))
+                Next
+                'no outputfile -> .mid
+                If lat1 + (yVal * (Int / 60)) >= 0 Then
+                    cr = "N"
+                Else
+                    cr = "S"
+                End If
+                ' CInt rounds to nearest rather than truncating, so u can come out one above the whole
+                ' degrees and v can come out negative: then v + 60 is the minutes past u - 1.
+                u = CInt(Math.Abs(lat1 + (yVal * (Int / 60))))
+                v = CInt(((Math.Abs(lat1 + (yVal * (Int / 60))) - u) * 60))
+                If v < 0 Then v = v + 60 : u = u - 1
+                ' Each row is a quoted label then the type, split by the comma declared as the
+                ' Delimiter.
+                midFile.WriteLine("""" & u.ToString & Chr(186) & " " & v & "' " & cr & """,""" & "Lat""")
+
+            Next
+
+            'Draw second set of lines for lon
+            For xVal = 0 To (y - 1)
+
+                'Draw array of points for every line using nested loop
+                outputFile.WriteLine("Pline " & c)
+                For yVal = 0 To (c - 1)
+                    'outputfile -> .mif     midfile -> .mid
+                    outputFile.WriteLine("   " & (lon1 + (xVal * (Int / 60))) & "   " & (lat1 + (yVal / 60)))
+                Next
+                'no outputfile -> .mid
+                If lon1 + (xVal * (Int / 60)) >= 0 Then
+                    cr = "E"
+                Else
+                    cr = "W"
+                End If
+                w = CInt(Math.Abs(lon1 + (xVal * (Int / 60))))
+                z = CInt(((Math.Abs(lon1 + (xVal * (Int / 60))) - w) * 60))
+                If z < 0 Then z = z + 60 : w = w - 1
+                midFile.WriteLine("""" & w.ToString & Chr(186) & " " & z & "' " & cr & """,""" & "Lon""")
+
+            Next
+
+            'Close files when through
+            outputFile.Close()
+            midFile.Close()
+        End Using
 
         'Notify user that task is done
         txtStatus.Text = "Process Completed"
@@ -252,87 +253,88 @@ Public Class Form1
         Dim hemi As Integer
         Dim nVal, eVal As Integer
 
-        'Create IO objects for writing to output file and .mid file
-        Dim outputFile As New StreamWriter(txtPath.Text)
-        Dim midFile As New StreamWriter(txtPath.Text.Remove(txtPath.Text.LastIndexOf(".")) + ".mid")
+        'Create IO objects for writing to output file and .mid file, closed by Using if one throws
+        Using outputFile As New StreamWriter(txtPath.Text), _
+            midFile As New StreamWriter(txtPath.Text.Remove(txtPath.Text.LastIndexOf(".")) + ".mid")
 
-        'Assign modifiers to variables and convert to Doubles
-        If Val(Trim(txtLat1.Text)) <= Val(Trim(txtLat2.Text)) Then
-            northing1 = Val(Trim(txtLat1.Text))
-            northing2 = Val(Trim(txtLat2.Text))
-        Else
-            northing1 = Val(Trim(txtLat2.Text))
-            northing2 = Val(Trim(txtLat1.Text))
-        End If
+            'Assign modifiers to variables and convert to Doubles
+            If Val(Trim(txtLat1.Text)) <= Val(Trim(txtLat2.Text)) Then
+                northing1 = Val(Trim(txtLat1.Text))
+                northing2 = Val(Trim(txtLat2.Text))
+            Else
+                northing1 = Val(Trim(txtLat2.Text))
+                northing2 = Val(Trim(txtLat1.Text))
+            End If
 
-        If Val(Trim(txtLon1.Text)) <= Val(Trim(txtLon2.Text)) Then
-            easting1 = Val(Trim(txtLon1.Text))
-            easting2 = Val(Trim(txtLon2.Text))
-        Else
-            easting1 = Val(Trim(txtLon2.Text))
-            easting2 = Val(Trim(txtLon1.Text))
-        End If
+            If Val(Trim(txtLon1.Text)) <= Val(Trim(txtLon2.Text)) Then
+                easting1 = Val(Trim(txtLon1.Text))
+                easting2 = Val(Trim(txtLon2.Text))
+            Else
+                easting1 = Val(Trim(txtLon2.Text))
+                easting2 = Val(Trim(txtLon1.Text))
+            End If
 
-        Int = CInt(Val(Trim(txtInt.Text)))
+            Int = CInt(Val(Trim(txtInt.Text)))
 
-        datum = cmbDatum.Text
-        cm = cmbCM.Text
+            datum = cmbDatum.Text
+            cm = cmbCM.Text
 
-        ' Southern hemisphere uses a false northing of 10000000 and northern uses 0. The form load
-        ' selects S, and the list is DropDownList, so hemi is always set.
-        If cmbHemi.SelectedIndex = 0 Then
-            hemi = 0
-        ElseIf cmbHemi.SelectedIndex = 1 Then
-            hemi = 10000000
-        End If
+            ' Southern hemisphere uses a false northing of 10000000 and northern uses 0. The form load
+            ' selects S, and the list is DropDownList, so hemi is always set.
+            If cmbHemi.SelectedIndex = 0 Then
+                hemi = 0
+            ElseIf cmbHemi.SelectedIndex = 1 Then
+                hemi = 10000000
+            End If
 
-        'Start writing constant portion of .mif
-        outputFile.WriteLine(" Version 300 ")
-        outputFile.WriteLine("Charset ""WindowsLatin1"" ")
-        outputFile.WriteLine("Delimiter"",""")
-        ' Origin latitude 0, scale 0.9996 and false easting 500000 are the fixed UTM parameters.
-        ' Only the datum, central meridian and false northing come from the form.
-        outputFile.WriteLine("CoordSys Earth Projection 8, " & datum & ", ""m"", " & cm & ", 0, 0.9996, 500000, " & hemi.ToString)
-        outputFile.WriteLine("Columns 2")
-        outputFile.WriteLine("  Grid_value Char( 20)")
-        ' Type is widened to 10 so that "Northing" and "Easting" fit.
-        outputFile.WriteLine("  Type       Char( 10)")
-        outputFile.WriteLine("Data")
+            'Start writing constant portion of .mif
+            outputFile.WriteLine(" Version 300 ")
+            outputFile.WriteLine("Charset ""WindowsLatin1"" ")
+            outputFile.WriteLine("Delimiter"",""")
+            ' Origin latitude 0, scale 0.9996 and false easting 500000 are the fixed UTM parameters.
+            ' Only the datum, central meridian and false northing come from the form.
+            outputFile.WriteLine("CoordSys Earth Projection 8, " & datum & ", ""m"", " & cm & ", 0, 0.9996, 500000, " & hemi.ToString)
+            outputFile.WriteLine("Columns 2")
+            outputFile.WriteLine("  Grid_value Char( 20)")
+            ' Type is widened to 10 so that "Northing" and "Easting" fit.
+            outputFile.WriteLine("  Type       Char( 10)")
+            outputFile.WriteLine("Data")
 
-        'Set boundry conditions for looping variables
-        x = CInt(((northing2 - northing1) / Int) + 1) 'Northing Lines
-        y = CInt(((easting2 - easting1) / Int) + 1) 'Easting Lines
+            'Set boundry conditions for looping variables
+            x = CInt(((northing2 - northing1) / Int) + 1) 'Northing Lines
+            y = CInt(((easting2 - easting1) / Int) + 1) 'Easting Lines
 
-        'Inform the user of the progress
-        txtStatus.Text = "Processing..."
+            'Inform the user of the progress
+            txtStatus.Text = "Processing..."
 
-        'Draw first set of lines for Northing
-        For nVal = 0 To (x - 1)
+            'Draw first set of lines for Northing
+            For nVal = 0 To (x - 1)
 
-            'Next line in output file
-            outputFile.WriteLine("Line " & easting1.ToString & " " & (northing1 + (Int * nVal)).ToString & " " & easting2.ToString & " " & (northing1 + (Int * nVal)).ToString)
-            outputFile.WriteLine("    Pen (1,2,0)")
+                'Next line in output file
+                outputFile.WriteLine("Line " & easting1.ToString & " " & (northing1 + (Int * nVal)).ToString & " " & easting2.ToString & " " & (northing1 + (Int * nVal)).ToString)
+                outputFile.WriteLine("    Pen (1,2,0)")
 
-            'File for MapInfo box
-            midFile.WriteLine("""N " & FormatNumber((northing1 + (Int * nVal)), 0) & " m"", Northing")
+                'File for MapInfo box
+                midFile.WriteLine("""N " & FormatNumber((northing1 + (Int * nVal)), 0) & " m"", Northing")
 
-        Next
+            Next
 
-        'Draw second set of lines for Easting
-        For eVal = 0 To (y - 1)
+            'Draw second set of lines for Easting
+            For eVal = 0 To (y - 1)
 
-            'Next line in output file
-            outputFile.WriteLine("Line " & (easting1 + (Int * eVal)).ToString & " " & northing1.ToString & " " & (easting1 + (Int * eVal)).ToString & " " & northing2.ToString)
-            outputFile.WriteLine("    Pen (1,2,0)")
+                'Next line in output file
+                outputFile.WriteLine("Line " & (easting1 + (Int * eVal)).ToString & " " & northing1.ToString & " " & (easting1 + (Int * eVal)).ToString & " " & northing2.ToString)
+                outputFile.WriteLine("    Pen (1,2,0)")
 
-            'File for MapInfo box
-            midFile.WriteLine("""E " & FormatNumber((easting1 + (Int * eVal)), 0) & " m"", Easting")
+                'File for MapInfo box
+                midFile.WriteLine("""E " & FormatNumber((easting1 + (Int * eVal)), 0) & " m"", Easting")
 
-        Next
+            Next
 
-        'Close files when through
-        outputFile.Close()
-        midFile.Close()
+            'Close files when through
+            outputFile.Close()
+            midFile.Close()
+        End Using
 
         'Notify user that task is done
         txtStatus.Text = "Process Completed"
